@@ -77,8 +77,9 @@ Public Class FDBDates
         m_dteEnd = Nothing
         m_dteStart = Nothing
 
-        ' Hide keeps the form alive, so the caller can still read the properties.
-        Me.Hide()
+        ' Closing a form shown with ShowDialog keeps it alive, so the caller can still read the
+        ' properties; under Mono, Hide would leave the main form disabled.
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
@@ -88,7 +89,7 @@ Public Class FDBDates
             m_dteStart = Nothing
         End If
 
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub dtpDateFrom_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpDateFrom.ValueChanged

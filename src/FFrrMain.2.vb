@@ -2,7 +2,6 @@ Imports Newtonsoft.Json.Linq
 Imports Newtonsoft.Json
 Imports DORVENORConfiguration
 Imports QVSCR = DORVENORCommonRoutines
-Imports MGen = DORVENORCommonRoutines.DORVENORMethods2011
 
 
 Partial Public Class FFrrMain

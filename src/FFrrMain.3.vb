@@ -280,7 +280,11 @@ Partial Public Class FFrrMain
                 ' output.
                 sbJSON.Append(DoHTMLIDFormatting("Public ID: ", cSB.GNZRef))
                 sbJSON.Append("Universal Time: " & m_strDateTimeAsString & vbNewLine)
-                sbJSON.Append("Local time (" & GetTimeZoneName(CDate(m_strNZDateTimeAsString)) & "): " & m_strNZDateTimeAsString & vbNewLine)
+                If m_strNZDateTimeAsString.Trim = "" Then
+                    sbJSON.Append("Local time (NZ??): " & vbNewLine)
+                Else
+                    sbJSON.Append("Local time (" & GetTimeZoneName(CDate(m_strNZDateTimeAsString)) & "): " & m_strNZDateTimeAsString & vbNewLine)
+                End If
                 ' Latitude is shown unsigned with a hemisphere letter. For example, -41.29 gives
                 ' "41.29&deg;S".
                 sbJSON.Append("Latitude, Longitude: " & Format(Math.Abs(cSB.Latitude), "0.00") & CStr(IIf(cSB.Latitude < 0, "&deg;S", "&deg;N")) & ", " & Format(cSB.Longitude, "0.00") & CStr(IIf(cSB.Longitude < 0, "&deg;W", "&deg;E")) & vbNewLine)

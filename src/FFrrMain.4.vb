@@ -433,7 +433,7 @@ Partial Public Class FFrrMain
     ''' One handler serves several buttons; the button name chooses which token setting is shown and
     ''' changed.
     ''' </summary>
-    Private Sub OACountTokenValue(sender As System.Object, e As System.EventArgs) Handles cmdOATTokenValue.Click, cmdSepTokenValue.Click, cmdPlaceTokenValue.Click, cmdCountTokenValue.Click
+    Private Sub OACountTokenValue(sender As System.Object, e As System.EventArgs) Handles cmdOATTokenValue.Click, cmdSepTokenValue.Click, cmdPlaceTokenValue.Click, cmdCountTokenValue.Click, cmdRCTokenValue.Click, cmdMMTokenValue.Click, cmdMMMinTokenValue.Click
         Dim ssMessage, ssTitle, ssCurrent, ssReturn As String
         ssReturn = ""
         ssMessage = ""

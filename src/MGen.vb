@@ -1,16 +1,5 @@
 Option Explicit On
 Module MGen
-    Private Declare Auto Function URLDownloadToFile Lib "urlmon" (
-        ByVal pCaller As IntPtr,
-        ByVal szURL As String,
-        ByVal szFileName As String,
-        ByVal dwReserved As Int32,
-        ByVal lpfnCB As IntPtr) As Int32
-
-    Private Declare Function DeleteUrlCacheEntry Lib "Wininet.dll" Alias _
-        "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
-
-
     Friend Function ZuluDate() As String
         Return "yyyy-MM-ddTHH:mm:ss.fffZ"
     End Function
@@ -29,20 +18,15 @@ Module MGen
 
     Friend Function DownloadDataFile(ByVal FileURL As String, ByVal FileTarget As String) As Boolean
         Dim blnFileOK As Boolean = True
-        Dim lngURLResult As Integer
         Try
             ' Deleting first means a failed download leaves no stale file behind.
             If My.Computer.FileSystem.FileExists(FileTarget) Then
                 My.Computer.FileSystem.DeleteFile(FileTarget)
             End If
-            ' Clears any cached copy so the download fetches fresh data; its result is ignored
-            ' because there may be no cache entry.
-            DeleteUrlCacheEntry(FileURL)
-            lngURLResult = URLDownloadToFile(IntPtr.Zero, FileURL, FileTarget, 0, IntPtr.Zero)
-            ' Zero means success; any other result counts as failure.
-            If lngURLResult <> 0 Then
-                blnFileOK = False
-            End If
+            ' Any failure, such as a missing file on the server, throws and counts as failure.
+            Using wcDownload As New System.Net.WebClient
+                wcDownload.DownloadFile(FileURL, FileTarget)
+            End Using
         Catch ex As Exception
             blnFileOK = False
         End Try
@@ -72,7 +56,7 @@ Module MGen
         Dim strOut As String = ""
         ' For "C:\data\a.csv", iSlash is 8, giving "C:\data" without the trailing slash, or
         ' "a.csv".
-        iSlash = InStrRev(PathAndFileName, "\")
+        iSlash = InStrRev(PathAndFileName, IO.Path.DirectorySeparatorChar)
         If iSlash > 0 Then
             If ExtractPath = True Then
                 strOut = PathAndFileName.Substring(0, iSlash - 1)
