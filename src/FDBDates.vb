@@ -40,14 +40,14 @@ Public Class FDBDates
     Private Sub OptionsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles opt30Days.CheckedChanged, optCustom.CheckedChanged, optLastDay.CheckedChanged, opt7Days.CheckedChanged
         Panel1.Enabled = False
         If opt7Days.Checked Then
-            lblMiniHelp.Text = "The data loaded will be the last whole number of days thus may have a part value of an the current day as well."
+            lblMiniHelp.Text = "The data loaded will be the last whole number of days thus 7 days may have a part value of an 8th day which will be the current day."
             If chkFeltOnly.Checked = False Then
                 m_intOption = 1
             Else
                 m_intOption = 11
             End If
         ElseIf optLastDay.Checked Then
-            lblMiniHelp.Text = "The data loaded will be the last whole number of days thus 7 days may have a part value of an 8th day which will be the current day."
+            lblMiniHelp.Text = "The data loaded will be the last whole number of days thus may have a part value of an the current day as well."
             If chkFeltOnly.Checked = False Then
                 m_intOption = 0
             Else

@@ -44,6 +44,7 @@ Public Class FeltTests
                               Sub(f)
                                   Dim fDates As FDBDates = CType(f, FDBDates)
                                   fDates.opt7Days.Checked = True
+                                  Assert.Contains("7 days may have a part value of an 8th day", fDates.lblMiniHelp.Text)
                                   Click(fDates.chkFeltOnly)
                                   fDates.cmdOK.PerformClick()
                               End Sub)
