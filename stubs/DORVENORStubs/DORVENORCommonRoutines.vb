@@ -1,9 +1,5 @@
 ' Stand-in for the maker's DORVENORCommonRoutines library: only the members the program calls,
 ' running its SQL against the SQLite database DORVENOR.db.
-Imports System.Collections.Generic
-Imports System.Data
-Imports Mono.Data.Sqlite
-Imports DORVENORConfiguration
 
 Namespace DORVENORCommonRoutines
 

@@ -1,7 +1,5 @@
 ' Stand-in for the maker's DORVENORConfiguration library: only the members the program calls,
 ' with the configuration kept in the SQLite database DORVENOR.db.
-Imports System.Data
-Imports Mono.Data.Sqlite
 
 Namespace DORVENORConfiguration
 

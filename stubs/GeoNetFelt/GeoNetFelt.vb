@@ -2,10 +2,6 @@
 ' path ends in /NAME.geojson with the file NAME.geojson from a folder, or with 404. Requests reach
 ' it as an HTTP proxy (absolute-form request line), so the program keeps its GeoNet address.
 ' Usage: mono GeoNetFelt.exe PORT FOLDER
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Text
 
 Module GeoNetFelt
 

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports MelraRen
-
 <Collection("UI")>
 Public Class FeltTests
 

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports MelraRen
-
 ''' <summary>
 ''' The rules that shape the output, the store and the dialogs that the jobs rest on.
 ''' </summary>

@@ -1,8 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Threading
-Imports Mono.Data.Sqlite
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
