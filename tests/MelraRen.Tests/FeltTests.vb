@@ -87,8 +87,7 @@ Public Class FeltTests
     Public Sub GetDataDownloadsTheEventAndListsItsPlaces()
         UiHost.Run(Sub()
                        Dim fMain As FFrrMain = OpenMain()
-                       fMain.txtGeoNetRef.Text = "2026p100001"
-                       fMain.cmdGet.PerformClick()
+                       GetData(fMain, "2026p100001")
 
                        Assert.Equal("Wellington [12]" & vbCrLf & "Palmerston North [1]" & vbCrLf, fMain.txtResults.Text)
                        Assert.True(File.Exists(ImportedFile("2026p100001")))
@@ -100,8 +99,7 @@ Public Class FeltTests
         UiHost.Run(Sub()
                        Dim fMain As FFrrMain = OpenMain()
                        fMain.txtResults.Text = "Earlier results"
-                       fMain.txtGeoNetRef.Text = "2026p999999"
-                       fMain.cmdGet.PerformClick()
+                       GetData(fMain, "2026p999999")
 
                        Assert.Equal("Earlier results", fMain.txtResults.Text)
                        Assert.False(File.Exists(ImportedFile("2026p999999")))
@@ -146,8 +144,7 @@ Public Class FeltTests
                        Settings.Reload()
                        Assert.Equal("Noticeable", Settings.MM04Code)
 
-                       fMain.txtGeoNetRef.Text = "2026p100001"
-                       fMain.cmdGet.PerformClick()
+                       GetData(fMain, "2026p100001")
                        Assert.Contains("<img src=""http://icons.example/mm4.png"" width=""34"" height=""17"" class=""alignleft"" /><strong>Noticeable [12]:</strong> Wellington [12]", fMain.txtResults.Text)
                        Assert.Contains("<strong>III Slight [1]:</strong> Palmerston North", fMain.txtResults.Text)
 

@@ -4,12 +4,6 @@
 <Collection("UI")>
 Public Class OutputTests
 
-    Private Function GetData(ByVal fMain As FFrrMain, ByVal reference As String) As String
-        fMain.txtGeoNetRef.Text = reference
-        fMain.cmdGet.PerformClick()
-        Return fMain.txtResults.Text
-    End Function
-
     <Fact>
     Public Sub NormalOutputWritesTheChosenElements()
         UiHost.Run(Sub()

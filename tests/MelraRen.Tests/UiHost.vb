@@ -63,13 +63,12 @@ Friend Module UiHost
 
     Private Sub Start()
         m_Home = Path.Combine(Path.GetTempPath(), "MelraRen.Tests." & Guid.NewGuid.ToString("N"))
-        Dim home As String = m_Home
-        DataFolder = Path.Combine(home, "data")
+        DataFolder = Path.Combine(m_Home, "data")
         Directory.CreateDirectory(Path.Combine(DataFolder, "DORVENOR Data Folder"))
         ' Mono reads HOME once at start, so the settings folders under it are named as well.
-        Environment.SetEnvironmentVariable("HOME", home)
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(home, ".local", "share"))
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(home, ".config"))
+        Environment.SetEnvironmentVariable("HOME", m_Home)
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(m_Home, ".local", "share"))
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(m_Home, ".config"))
         Environment.SetEnvironmentVariable("DORVENOR_DATA", DataFolder)
 
         ' The GeoNet stand-in serves the files in Data, and the web client reaches it as a proxy.
@@ -206,6 +205,15 @@ Friend Module UiHost
                    f.Controls.OfType(Of Button).Single(Function(b) b.Text = "Open").PerformClick()
                End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Types the event reference, presses Get Data and returns the results.
+    ''' </summary>
+    Friend Function GetData(ByVal fMain As MelraRen.FFrrMain, ByVal reference As String) As String
+        fMain.txtGeoNetRef.Text = reference
+        fMain.cmdGet.PerformClick()
+        Return fMain.txtResults.Text
+    End Function
 
     Friend Function OpenMain() As MelraRen.FFrrMain
         Dim fMain As New MelraRen.FFrrMain
