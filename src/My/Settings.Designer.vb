@@ -48,6 +48,8 @@ Namespace My
             If ShouldUpgrade Then
                 Upgrade()
                 ShouldUpgrade = False
+                ' Under Mono, Save writes a setting still at its unset default as empty; setting each one keeps it.
+                For Each p As Global.System.Configuration.SettingsProperty In Properties : Me(p.Name) = Me(p.Name) : Next
                 Save()
             End If
         End Sub

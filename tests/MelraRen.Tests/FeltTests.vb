@@ -32,6 +32,22 @@ Public Class FeltTests
     End Sub
 
     <Fact>
+    Public Sub AFirstStartKeepsTheInstalledTextSettings()
+        UiHost.Run(Sub()
+                       For Each userConfig As String In Directory.GetFiles(Environment.GetEnvironmentVariable("XDG_DATA_HOME"), "user.config", SearchOption.AllDirectories)
+                           File.Delete(userConfig)
+                       Next
+                       Dim firstStart As New Global.MelraRen.My.MySettings
+                       firstStart.Save()
+
+                       Dim nextStart As New Global.MelraRen.My.MySettings
+                       Assert.Equal("id", nextStart.elementSeparatorToken)
+                       Assert.Equal("place", nextStart.placeNameToken)
+                       Assert.Equal("Moderate", nextStart.MM04Code)
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LoadFromDatabaseListsTheFeltEventsOfTheLastSevenDaysNewestFirst()
         UiHost.Run(Sub()
                        MakeDatabase(True, {"2026p000003", 3, 1, "Napier"}, {"2026p000001", 1, 1, "Wellington"},
