@@ -544,7 +544,12 @@ Partial Public Class FFrrMain
 
     Private Sub tsbtnHelp_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnHelp.Click
         Try
-            System.Diagnostics.Process.Start("http://docs.example/nz-felt-reports-reader/")
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Mono's shell-execute does not open an address, so xdg-open is handed it.
+                System.Diagnostics.Process.Start("xdg-open", "http://docs.example/nz-felt-reports-reader/")
+            Else
+                System.Diagnostics.Process.Start("http://docs.example/nz-felt-reports-reader/")
+            End If
         Catch eX As Exception
             Exit Try
         End Try

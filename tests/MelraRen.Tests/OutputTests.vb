@@ -205,4 +205,29 @@ Public Class OutputTests
                    End Sub)
     End Sub
 
+    <Fact>
+    Public Sub HelpHandsTheDocsAddressToTheBrowser()
+        UiHost.Run(Sub()
+                       ' An xdg-open first on PATH writes down what it was handed.
+                       Dim bin As String = Path.Combine(DataFolder, "bin")
+                       Dim opened As String = Path.Combine(DataFolder, "opened.txt")
+                       Directory.CreateDirectory(bin)
+                       File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$@"" > """ & opened & """" & vbLf)
+                       Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+                       Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+                       Environment.SetEnvironmentVariable("PATH", bin & ":" & oldPath)
+                       Try
+                           OpenMain().tsbtnHelp.PerformClick()
+                           For tries As Integer = 1 To 50
+                               If File.Exists(opened) AndAlso File.ReadAllText(opened) <> "" Then Exit For
+                               Thread.Sleep(100)
+                           Next
+                       Finally
+                           Environment.SetEnvironmentVariable("PATH", oldPath)
+                       End Try
+
+                       Assert.Equal("http://docs.example/nz-felt-reports-reader/" & vbLf, File.ReadAllText(opened))
+                   End Sub)
+    End Sub
+
 End Class
