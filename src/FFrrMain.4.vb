@@ -543,12 +543,13 @@ Partial Public Class FFrrMain
     End Sub
 
     Private Sub tsbtnHelp_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnHelp.Click
+        Dim strHelpAddress As String = "http://docs.example/nz-felt-reports-reader/"
         Try
             If Environment.OSVersion.Platform = PlatformID.Unix Then
                 ' Mono's shell-execute does not open an address, so xdg-open is handed it.
-                System.Diagnostics.Process.Start("xdg-open", "http://docs.example/nz-felt-reports-reader/")
+                System.Diagnostics.Process.Start("xdg-open", strHelpAddress)
             Else
-                System.Diagnostics.Process.Start("http://docs.example/nz-felt-reports-reader/")
+                System.Diagnostics.Process.Start(strHelpAddress)
             End If
         Catch eX As Exception
             Exit Try
