@@ -124,7 +124,6 @@ Partial Public Class FFrrMain
                     sErrorMessage = ""
                     For Each ED As QVSCR.CommonRoutines.ErrorData In cCommon.OperationalErrors
                         sErrorMessage &= ED.sMessage & vbCrLf
-                        MessageBox.Show(sErrorMessage, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Next
                     MessageBox.Show(sErrorMessage, AppTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ' The errors are cleared after display so that the next failure shows only its
@@ -166,7 +165,7 @@ Partial Public Class FFrrMain
                 sbEvent.Append(sparts(0))
                 sbEvent.Replace("-", "/")
                 m_strDateTimeAsString = sbEvent.ToString & " " & sparts2(0)
-                TT = CDate(m_strDateTimeAsString)
+                TT = DateTime.SpecifyKind(CDate(m_strDateTimeAsString), DateTimeKind.Utc)
                 ' This Windows zone id also applies daylight saving, despite "Standard" in its
                 ' name.
                 TransferTime = TimeZoneInfo.ConvertTimeBySystemTimeZoneId(TT, "New Zealand Standard Time")
@@ -308,7 +307,7 @@ Partial Public Class FFrrMain
                     sb.Append(sparts(0))
                     sb.Replace("-", "/")
                     m_strDateTimeAsString = sb.ToString & " " & sparts2(0)
-                    Dim TT As DateTime = CDate(m_strDateTimeAsString)
+                    Dim TT As DateTime = DateTime.SpecifyKind(CDate(m_strDateTimeAsString), DateTimeKind.Utc)
                     Dim TransferTime As DateTime = TimeZoneInfo.ConvertTimeBySystemTimeZoneId(TT, "New Zealand Standard Time")
                     m_strNZDateTimeAsString = (TransferTime.ToString("yyyy/MM/dd HH:mm:ss"))
                     sb.Length = 0
@@ -349,9 +348,9 @@ Partial Public Class FFrrMain
                     sb.Append(s)
                     If optEventSepHR.Checked Then
                         ' The separator is a paragraph of nudHRChars copies of the first character
-                        ' of txtChar, so txtChar must not be empty. A value of 5 with "-" gives
+                        ' of txtChar, or of "_" when txtChar is empty. A value of 5 with "-" gives
                         ' <p>-----</p>.
-                        sb.Append("<p>" & StrDup(CInt(Val(nudHRChars.Value)), txtChar.Text.Substring(0, 1)) & "</p>" & vbCrLf)
+                        sb.Append("<p>" & StrDup(CInt(Val(nudHRChars.Value)), (txtChar.Text & "_").Substring(0, 1)) & "</p>" & vbCrLf)
                     Else
                         ' nudCRNumber line breaks plus one more, so 2 gives three vbCrLf.
                         For i As Integer = 0 To CInt(Val(nudCRNumber.Value)) - 1

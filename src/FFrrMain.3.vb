@@ -285,9 +285,9 @@ Partial Public Class FFrrMain
                 Else
                     sbJSON.Append("Local time (" & GetTimeZoneName(CDate(m_strNZDateTimeAsString)) & "): " & m_strNZDateTimeAsString & vbNewLine)
                 End If
-                ' Latitude is shown unsigned with a hemisphere letter. For example, -41.29 gives
-                ' "41.29&deg;S".
-                sbJSON.Append("Latitude, Longitude: " & Format(Math.Abs(cSB.Latitude), "0.00") & CStr(IIf(cSB.Latitude < 0, "&deg;S", "&deg;N")) & ", " & Format(cSB.Longitude, "0.00") & CStr(IIf(cSB.Longitude < 0, "&deg;W", "&deg;E")) & vbNewLine)
+                ' Latitude and longitude are shown unsigned with a hemisphere letter. For example,
+                ' -41.29 gives "41.29&deg;S".
+                sbJSON.Append("Latitude, Longitude: " & Format(Math.Abs(cSB.Latitude), "0.00") & CStr(IIf(cSB.Latitude < 0, "&deg;S", "&deg;N")) & ", " & Format(Math.Abs(cSB.Longitude), "0.00") & CStr(IIf(cSB.Longitude < 0, "&deg;W", "&deg;E")) & vbNewLine)
                 mGeoData = cFEGL.LookUpAll(cSB.Latitude, cSB.Longitude, True)
                 ' The sub-area number from the lookup is appended in the form "[GLn]".
                 sbJSON.Append("Location: " & m_strLocation.Trim & " - [GL" & mGeoData.SubAreaNumber.ToString & "]" & vbNewLine)
@@ -324,7 +324,7 @@ Partial Public Class FFrrMain
                     Else
                         sbJSON.Append("Local time (" & GetTimeZoneName(CDate(m_strNZDateTimeAsString)) & "): " & m_strNZDateTimeAsString & vbNewLine)
                     End If
-                    sbJSON.Append("Latitude, Longitude: " & Format(Math.Abs(cSB.Latitude), "0.00") & CStr(IIf(cSB.Latitude < 0, "&deg;S", "&deg;N")) & ", " & Format(cSB.Longitude, "0.00") & CStr(IIf(cSB.Longitude < 0, "&deg;W", "&deg;E")) & vbNewLine)
+                    sbJSON.Append("Latitude, Longitude: " & Format(Math.Abs(cSB.Latitude), "0.00") & CStr(IIf(cSB.Latitude < 0, "&deg;S", "&deg;N")) & ", " & Format(Math.Abs(cSB.Longitude), "0.00") & CStr(IIf(cSB.Longitude < 0, "&deg;W", "&deg;E")) & vbNewLine)
                     mGeoData = cFEGL.LookUpAll(cSB.Latitude, cSB.Longitude, True)
                     sbJSON.Append("Location: " & m_strLocation.Trim & " - [GL" & mGeoData.SubAreaNumber.ToString & "]" & vbNewLine)
                     sbJSON.Append("Depth: " & cSB.Depth.ToString & " Km" & vbNewLine)

@@ -187,7 +187,8 @@ Partial Public Class FFrrMain
         lngStrhasDate = nzTime.Ticks
 
         'Create a DateTime variable
-        Dim thisNZDate As New DateTime(lngStrhasDate, DateTimeKind.Local)
+        ' Its kind is unspecified, so the check below reads it as New Zealand time, not machine time.
+        Dim thisNZDate As New DateTime(lngStrhasDate, DateTimeKind.Unspecified)
 
         Dim timeinfo As TimeZoneInfo
 
@@ -540,6 +541,7 @@ Partial Public Class FFrrMain
     Private Sub tsbtnEditMMCodes_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnEditMMCodes.Click
         Dim sentMsg As New FMMCodesEdit
         sentMsg.ShowDialog()
+        sentMsg.Dispose()
     End Sub
 
     Private Sub tsbtnHelp_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnHelp.Click
@@ -612,8 +614,8 @@ Partial Public Class FFrrMain
 
                 If optEventSepHR.Checked Then
                     ' Example: 20 characters of "_" gives "<p>" followed by twenty underscores and
-                    ' "</p>".
-                    sbFinalString.Append("<p>" + Strings.StrDup(CType(Val(nudHRChars.Value), Integer), txtChar.Text.Substring(0, 1)) + "</p>")
+                    ' "</p>". An empty character box also gives "_".
+                    sbFinalString.Append("<p>" + Strings.StrDup(CType(Val(nudHRChars.Value), Integer), (txtChar.Text & "_").Substring(0, 1)) + "</p>")
                 Else
                     ' Writes the chosen number of line breaks plus one more; a count of 2 gives
                     ' three newlines.

@@ -6,6 +6,7 @@ Friend Class SBPlaces
     Implements IEnumerable
 
     Dim colRecords As New Collection
+    Dim m_intKeysIssued As Integer = 0
 
     Dim m_strGNZRef As String = ""
     Dim m_intOATotal As Integer = 0
@@ -41,9 +42,11 @@ Friend Class SBPlaces
         On Error Resume Next
 
         With oNewMember
-            ' The key comes from the current count plus one, padded to five digits: with two
-            ' records held, the new key is "P00003". Past 99999 the number simply grows wider.
-            strReturn = "P" & Format(colRecords.Count + 1, "00000")
+            ' The key comes from the number of keys issued so far plus one, padded to five digits:
+            ' after two adds, the new key is "P00003", even if a record was deleted. Past 99999
+            ' the number simply grows wider.
+            m_intKeysIssued += 1
+            strReturn = "P" & Format(m_intKeysIssued, "00000")
             .ID = strReturn
             ' The same string is both the record's ID and its collection key, so Item with
             ' that ID finds the record again.

@@ -86,17 +86,18 @@ Public Class FeltTests
     <Fact>
     Public Sub ClickingARowPicksTheEventForGetData()
         UiHost.Run(Sub()
-                       MakeDatabase(True, {"2026p100001", 1, 1, "25 km north of Seddon {F}"}, {"2026p100002", 2, 0, "Nelson"})
+                       ' The UTC time is the evening before the end of New Zealand daylight saving.
+                       MakeDatabase(True, {"2026p100001", #4/4/2026 10:00:00 AM#, 1, "25 km north of Seddon {F}"}, {"2026p100002", 2, 0, "Nelson"})
                        Dim fMain As FFrrMain = OpenMain()
                        fMain.optSeaBreezeOutput.Checked = True
-                       LoadFromDatabase(fMain)
-                       Click(fMain.dgvEvents, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
+                       LoadFromDatabase(fMain, #4/1/2026#)
+                       Click(fMain.dgvEvents, "OnCellClick", New DataGridViewCellEventArgs(0, 1))
                        Assert.Equal("2026p100001", fMain.txtGeoNetRef.Text)
 
                        fMain.cmdGet.PerformClick()
-                       Assert.Matches("Local time \(NZ[DS]T\): \d{4}/\d\d/\d\d \d\d:\d\d:\d\d", fMain.txtResults.Text)
+                       Assert.Contains("Universal Time: 2026/04/04 10:00:00" & vbCrLf & "Local time (NZDT): 2026/04/04 23:00:00" & vbCrLf, fMain.txtResults.Text)
                        Assert.Contains("Location: 25 km north of Seddon - [GL", fMain.txtResults.Text)
-                   End Sub)
+                   End Sub, zone:="America/New_York")
     End Sub
 
     <Fact>
@@ -108,6 +109,16 @@ Public Class FeltTests
                        Assert.Equal("Wellington [12]" & vbCrLf & "Palmerston North [1]" & vbCrLf, fMain.txtResults.Text)
                        Assert.True(File.Exists(ImportedFile("2026p100001")))
                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub APlaceAddedAfterADeleteGetsAKeyOfItsOwn()
+        Dim places As New SBPlaces
+        places.Add()
+        Dim second As String = places.Add()
+        places.Delete("P00001")
+        Assert.NotEqual(second, places.Add())
+        Assert.Equal(2L, places.Count)
     End Sub
 
     <Fact>
@@ -125,10 +136,10 @@ Public Class FeltTests
     <Fact>
     Public Sub SelectedDBRowsBuildsOneOutputOfTheHeadingAndEachEvent()
         UiHost.Run(Sub()
-                       MakeDatabase(True, {"2026p100001", 1, 1, "Seddon"}, {"2026p100002", 2, 1, "Nelson"})
+                       MakeDatabase(True, {"2026p100001", #4/4/2026 10:00:00 AM#, 1, "Seddon"}, {"2026p100002", 2, 1, "Nelson"})
                        Settings.DBMulti = True
                        Dim fMain As FFrrMain = OpenMain()
-                       LoadFromDatabase(fMain)
+                       LoadFromDatabase(fMain, #4/1/2026#)
                        fMain.dgvEvents.SelectAll()
                        fMain.cmdDBRows.PerformClick()
 
@@ -139,7 +150,15 @@ Public Class FeltTests
                        Assert.Contains("Report ID: 2026p100001" & vbCrLf & "Wellington [12]", fMain.txtResults.Text)
                        Assert.Contains("Report ID: 2026p100002" & vbCrLf & "Nelson [13]", fMain.txtResults.Text)
                        Assert.Equal("", parts(2))
-                   End Sub)
+
+                       ' SeaBreeze output gives each event's New Zealand time; an empty separator character gives "_".
+                       fMain.optSeaBreezeOutput.Checked = True
+                       fMain.txtChar.Text = ""
+                       fMain.dgvEvents.SelectAll()
+                       fMain.cmdDBRows.PerformClick()
+                       Assert.Contains("Universal Time: 2026/04/04 10:00:00" & vbCrLf & "Local time (NZDT): 2026/04/04 23:00:00" & vbCrLf, fMain.txtResults.Text)
+                       Assert.Equal(3, fMain.txtResults.Text.Split({separator}, StringSplitOptions.None).Length)
+                   End Sub, zone:="America/New_York")
     End Sub
 
     <Fact>

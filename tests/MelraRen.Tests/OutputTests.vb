@@ -125,6 +125,14 @@ Public Class OutputTests
                        fMain.cmdRetrieveStore.PerformClick()
                        Assert.Equal(first & vbCrLf & vbCrLf & second & vbCrLf & vbCrLf, fMain.txtResults.Text)
                        Assert.Equal("0", fMain.lblStoredResults.Text)
+
+                       ' With the rule separator, an empty character box gives "_".
+                       GetData(fMain, "2026p100001")
+                       fMain.cmdAddToStore.PerformClick()
+                       fMain.optEventSepHR.Checked = True
+                       fMain.txtChar.Text = ""
+                       fMain.cmdRetrieveStore.PerformClick()
+                       Assert.Equal(first & "<p>" & New String("_"c, 50) & "</p>", fMain.txtResults.Text)
                    End Sub)
     End Sub
 

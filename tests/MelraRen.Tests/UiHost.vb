@@ -28,6 +28,7 @@ Friend Module UiHost
     Private m_Timers As New List(Of Windows.Forms.Timer)
     Private m_Server As Process
     Private m_Home As String
+    Private ReadOnly m_MachineZone As String = Environment.GetEnvironmentVariable("TZ")
 
     Friend ReadOnly Property Settings As Global.MelraRen.My.MySettings
         Get
@@ -36,19 +37,22 @@ Friend Module UiHost
     End Property
 
     ''' <summary>
-    ''' Sets up the machine once, resets the settings and runs the body on the UI thread.
+    ''' Sets up the machine once, resets the settings and runs the body on the UI thread, with the
+    ''' machine in the given zone, such as America/New_York, when one is named.
     ''' </summary>
-    Friend Sub Run(ByVal body As Action)
+    Friend Sub Run(ByVal body As Action, ByVal Optional zone As String = Nothing)
         If m_Invoker Is Nothing Then Start()
         Dim failure As Exception = Nothing
         m_DialogFailure = Nothing
         m_Invoker.Invoke(Sub()
                              Try
                                  Settings.Reset()
+                                 SetZone(zone)
                                  body()
                              Catch ex As Exception
                                  failure = ex
                              End Try
+                             SetZone(Nothing)
                              For Each t As Windows.Forms.Timer In m_Timers
                                  t.Dispose()
                              Next
@@ -59,6 +63,15 @@ Friend Module UiHost
                          End Sub)
         If failure Is Nothing Then failure = m_DialogFailure
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' A zone file's full path in TZ sets the zone, as on a machine in that zone; Nothing gives the
+    ''' machine's own zone back.
+    ''' </summary>
+    Private Sub SetZone(ByVal zone As String)
+        Environment.SetEnvironmentVariable("TZ", If(zone Is Nothing, m_MachineZone, "/usr/share/zoneinfo/" & zone))
+        TimeZoneInfo.ClearCachedData()
     End Sub
 
     Private Sub Start()
@@ -122,11 +135,11 @@ Friend Module UiHost
                     cmd.ExecuteNonQuery()
                 End Using
             End If
-            ' Each row is QuakeID, days before now, FeltFlag and Location.
+            ' Each row is QuakeID, days before now or a UTC time, FeltFlag and Location.
             For Each row() As Object In rows
                 Using cmd As New SqliteCommand("INSERT INTO tbl_GNTNZDataDORVENOR (QuakeID, NetworkSource, FileSource, Version, DateTimeAsString, Latitude, Longitude, Magnitude, MagType, Energy, NumReportingStations, Depth, Location, FeltFlag, Status, Revised) VALUES (@id, 'NZ', 'GeoNet', 1, @time, -41.5, 174.2, 4.7, 'ML', 0, 20, 25.5, @place, @felt, 'reviewed', '')", cn)
                     cmd.Parameters.AddWithValue("@id", row(0))
-                    cmd.Parameters.AddWithValue("@time", Date.UtcNow.AddDays(-CDbl(row(1))).ToString("yyyy-MM-ddTHH:mm:ss.fffZ"))
+                    cmd.Parameters.AddWithValue("@time", If(TypeOf row(1) Is Date, CDate(row(1)), Date.UtcNow.AddDays(-CDbl(row(1)))).ToString("yyyy-MM-ddTHH:mm:ss.fffZ"))
                     cmd.Parameters.AddWithValue("@felt", row(2))
                     cmd.Parameters.AddWithValue("@place", row(3))
                     cmd.ExecuteNonQuery()
@@ -188,10 +201,19 @@ Friend Module UiHost
     End Sub
 
     ''' <summary>
-    ''' Answers FDBDates with its defaults, Last 7 days and every event, and loads the grid.
+    ''' Answers FDBDates with its defaults, Last 7 days and every event, or with custom dates from
+    ''' the given day to today, and loads the grid.
     ''' </summary>
-    Friend Sub LoadFromDatabase(ByVal fMain As MelraRen.FFrrMain)
-        Answer(Function(f) TypeOf f Is MelraRen.FDBDates, Sub(f) CType(f, MelraRen.FDBDates).cmdOK.PerformClick())
+    Friend Sub LoadFromDatabase(ByVal fMain As MelraRen.FFrrMain, ByVal Optional fromDay As Date? = Nothing)
+        Answer(Function(f) TypeOf f Is MelraRen.FDBDates,
+               Sub(f)
+                   Dim fDates As MelraRen.FDBDates = CType(f, MelraRen.FDBDates)
+                   If fromDay.HasValue Then
+                       fDates.optCustom.Checked = True
+                       fDates.dtpDateFrom.Value = fromDay.Value
+                   End If
+                   fDates.cmdOK.PerformClick()
+               End Sub)
         fMain.tsbtnLoadFromDB.PerformClick()
     End Sub
 
