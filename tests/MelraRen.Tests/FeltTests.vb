@@ -151,7 +151,8 @@ Public Class FeltTests
                        Assert.Contains("Report ID: 2026p100002" & vbCrLf & "Nelson [13]", fMain.txtResults.Text)
                        Assert.Equal("", parts(2))
 
-                       ' SeaBreeze output gives each event's New Zealand time; an empty separator character gives "_".
+                       ' SeaBreeze output gives each event's New Zealand time; an empty separator
+                       ' character gives "_".
                        fMain.optSeaBreezeOutput.Checked = True
                        fMain.txtChar.Text = ""
                        fMain.dgvEvents.SelectAll()
