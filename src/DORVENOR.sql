@@ -1,5 +1,5 @@
 -- The DORVENOR database schema. The program reads the events table's columns by position, in
--- the order of the DisplayCols enum in FFrrMain.4.vb.
+-- the order of the DisplayCols enum in FFrrMain.Options.vb.
 CREATE TABLE tbl_GNTNZDataDORVENOR (
     QuakeID TEXT PRIMARY KEY,
     NetworkSource TEXT,

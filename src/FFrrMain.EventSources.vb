@@ -71,23 +71,23 @@ Partial Public Class FFrrMain
             DT = cCommon.SelectRowsIntoDataTable(sbSQL.ToString, AOK)
             If AOK Then
                 dgvEvents.DataSource = DT
-                ' Column positions depend on the order of the default SELECT: 5 and 6 take the
-                ' coordinate format, 11 the depth format and 7 the magnitude format.
+                ' Column positions depend on the order of the default SELECT, which DisplayCols
+                ' names.
                 If m_strUserCoordinatesFormat.Trim > "" Then
-                    dgvEvents.Columns(5).DefaultCellStyle.Format = m_strUserCoordinatesFormat
-                    dgvEvents.Columns(6).DefaultCellStyle.Format = m_strUserCoordinatesFormat
+                    dgvEvents.Columns(DisplayCols.Latitude).DefaultCellStyle.Format = m_strUserCoordinatesFormat
+                    dgvEvents.Columns(DisplayCols.Longitude).DefaultCellStyle.Format = m_strUserCoordinatesFormat
                 End If
-                dgvEvents.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                dgvEvents.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                dgvEvents.Columns(DisplayCols.Latitude).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                dgvEvents.Columns(DisplayCols.Longitude).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 If m_strUserDepthFormat.Trim > "" Then
-                    dgvEvents.Columns(11).DefaultCellStyle.Format = m_strUserDepthFormat
+                    dgvEvents.Columns(DisplayCols.Depth).DefaultCellStyle.Format = m_strUserDepthFormat
                 End If
-                dgvEvents.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                dgvEvents.Columns(DisplayCols.Depth).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 If m_strUserMagFormat.Trim > "" Then
-                    dgvEvents.Columns(7).DefaultCellStyle.Format = m_strUserMagFormat
+                    dgvEvents.Columns(DisplayCols.Magnitude).DefaultCellStyle.Format = m_strUserMagFormat
                 End If
-                dgvEvents.Columns(7).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                dgvEvents.Columns(9).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                dgvEvents.Columns(DisplayCols.Magnitude).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                dgvEvents.Columns(DisplayCols.Energy).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
                 ' A missing width parameter throws. That is treated as having no user widths,
                 ' which also triggers the wide column below.
@@ -154,9 +154,9 @@ Partial Public Class FFrrMain
             ' Tag holds the multi-select state as "on" or "off" and must be set before the first
             ' click. Single-row details are only captured while multi-select is off.
             If tsbtnMulti.Tag.ToString = "off" Then
-                strEventTime = CStr(dgvEvents.Rows(e.RowIndex).Cells(0).Value)
+                strEventTime = CStr(dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.QuakeID).Value)
                 txtGeoNetRef.Text = strEventTime
-                sPlace = dgvEvents.Rows(e.RowIndex).Cells(4).Value.ToString ''use datetimeasstring
+                sPlace = dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.DateTimeAsString).Value.ToString ''use datetimeasstring
                 ' The stored time must contain a "T" (otherwise sparts(1) fails). Text of the form
                 ' yyyy-MM-ddTHH:mm:ss.fff becomes "yyyy/MM/dd HH:mm:ss", with the fraction
                 ' dropped.
@@ -171,7 +171,7 @@ Partial Public Class FFrrMain
                 TransferTime = TimeZoneInfo.ConvertTimeBySystemTimeZoneId(TT, "New Zealand Standard Time")
                 m_strNZDateTimeAsString = (TransferTime.ToString("yyyy/MM/dd HH:mm:ss"))
                 sbEvent.Length = 0
-                sbEvent.Append(dgvEvents.Rows(e.RowIndex).Cells(12).Value.ToString)
+                sbEvent.Append(dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.Location).Value.ToString)
                 ' The {F} marker is stripped from the location text before it is used.
                 sbEvent.Replace("{F}", "")
                 m_strLocation = sbEvent.ToString
@@ -298,9 +298,9 @@ Partial Public Class FFrrMain
                     m_strDateTimeAsString = ""
                     m_strNZDateTimeAsString = ""
                     m_strLocation = ""
-                    sPlace = CStr(row.Cells(0).Value)
+                    sPlace = CStr(row.Cells(DisplayCols.QuakeID).Value)
                     txtGeoNetRef.Text = sPlace
-                    sEventCat = row.Cells(4).Value.ToString
+                    sEventCat = row.Cells(DisplayCols.DateTimeAsString).Value.ToString
                     sparts = sEventCat.Split(CChar("T"))
                     sparts2 = sparts(1).Split(CChar("."))
                     sb.Length = 0
@@ -311,7 +311,7 @@ Partial Public Class FFrrMain
                     Dim TransferTime As DateTime = TimeZoneInfo.ConvertTimeBySystemTimeZoneId(TT, "New Zealand Standard Time")
                     m_strNZDateTimeAsString = (TransferTime.ToString("yyyy/MM/dd HH:mm:ss"))
                     sb.Length = 0
-                    sb.Append(row.Cells(12).Value.ToString)
+                    sb.Append(row.Cells(DisplayCols.Location).Value.ToString)
                     sb.Replace("{F}", "")
                     m_strLocation = sb.ToString
                     bDir = DownloadEventFile(sPlace)
