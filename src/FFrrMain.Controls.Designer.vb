@@ -38,7 +38,7 @@ Partial Class FFrrMain
     Friend WithEvents chkCountFelt As System.Windows.Forms.CheckBox
     Friend WithEvents chkCountInBrackets As System.Windows.Forms.CheckBox
     Friend WithEvents chkGetGeometry As System.Windows.Forms.CheckBox
-    Friend WithEvents chkSuppressPlceToken As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSuppressPlaceToken As System.Windows.Forms.CheckBox
     Friend WithEvents cmdDBRows As System.Windows.Forms.Button
     Friend WithEvents lblOR As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel

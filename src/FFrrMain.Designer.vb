@@ -35,7 +35,7 @@ Partial Class FFrrMain
         Me.chkSBCategories = New System.Windows.Forms.CheckBox
         Me.optSeaBreezeOutput = New System.Windows.Forms.RadioButton
         Me.optNormalOutput = New System.Windows.Forms.RadioButton
-        Me.chkSuppressPlceToken = New System.Windows.Forms.CheckBox
+        Me.chkSuppressPlaceToken = New System.Windows.Forms.CheckBox
         Me.chkCountInBrackets = New System.Windows.Forms.CheckBox
         Me.chkGetGeometry = New System.Windows.Forms.CheckBox
         Me.Label14 = New System.Windows.Forms.Label
@@ -354,7 +354,7 @@ Partial Class FFrrMain
         Me.tabElementSel.Controls.Add(Me.Label5)
         Me.tabElementSel.Controls.Add(Me.Label16)
         Me.tabElementSel.Controls.Add(Me.Panel1)
-        Me.tabElementSel.Controls.Add(Me.chkSuppressPlceToken)
+        Me.tabElementSel.Controls.Add(Me.chkSuppressPlaceToken)
         Me.tabElementSel.Controls.Add(Me.chkCountInBrackets)
         Me.tabElementSel.Controls.Add(Me.chkGetGeometry)
         Me.tabElementSel.Controls.Add(Me.Label14)
@@ -469,15 +469,15 @@ Partial Class FFrrMain
         Me.optNormalOutput.Text = "Use Output settings above"
         Me.optNormalOutput.UseVisualStyleBackColor = True
         '
-        'chkSuppressPlceToken
+        'chkSuppressPlaceToken
         '
-        Me.chkSuppressPlceToken.AutoSize = True
-        Me.chkSuppressPlceToken.Location = New System.Drawing.Point(23, 280)
-        Me.chkSuppressPlceToken.Name = "chkSuppressPlceToken"
-        Me.chkSuppressPlceToken.Size = New System.Drawing.Size(369, 22)
-        Me.chkSuppressPlceToken.TabIndex = 10
-        Me.chkSuppressPlceToken.Text = "Suppress Place token (Don't show the word 'Place')"
-        Me.chkSuppressPlceToken.UseVisualStyleBackColor = True
+        Me.chkSuppressPlaceToken.AutoSize = True
+        Me.chkSuppressPlaceToken.Location = New System.Drawing.Point(23, 280)
+        Me.chkSuppressPlaceToken.Name = "chkSuppressPlaceToken"
+        Me.chkSuppressPlaceToken.Size = New System.Drawing.Size(369, 22)
+        Me.chkSuppressPlaceToken.TabIndex = 10
+        Me.chkSuppressPlaceToken.Text = "Suppress Place token (Don't show the word 'Place')"
+        Me.chkSuppressPlaceToken.UseVisualStyleBackColor = True
         '
         'chkCountInBrackets
         '

@@ -23,11 +23,11 @@ Partial Public Class FFrrMain
 
     Private Sub tsbtnLoadFromDB_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnLoadFromDB.Click
 
-        Dim C As String = config.FetchSQLT(EnumSets.SQLTextID.SELECT_DEFAULT, "")
+        Dim sSelectText As String = config.FetchSQLT(EnumSets.SQLTextID.SELECT_DEFAULT, "")
         Dim fr As FDBDates
         Dim DoIt As Boolean = True
         ' The SELECT text from config must end so that the table name can follow it directly.
-        Dim sbSQL As New System.Text.StringBuilder(C & " tbl_GNTNZDataDORVENOR WHERE ")
+        Dim sbSQL As New System.Text.StringBuilder(sSelectText & " tbl_GNTNZDataDORVENOR WHERE ")
         Dim DT As New DataTable
         Dim AOK As Boolean = False
         Dim strAllUserCols As String = ""
@@ -137,8 +137,8 @@ Partial Public Class FFrrMain
     End Sub
 
     Private Sub EventsGridCellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEvents.CellClick
-        Dim strEventTime As String = ""
-        Dim sPlace As String = ""
+        Dim strQuakeID As String = ""
+        Dim sDateTime As String = ""
         Dim sbEvent As System.Text.StringBuilder
         Dim sparts() As String
         Dim sparts2() As String
@@ -154,13 +154,13 @@ Partial Public Class FFrrMain
             ' Tag holds the multi-select state as "on" or "off" and must be set before the first
             ' click. Single-row details are only captured while multi-select is off.
             If tsbtnMulti.Tag.ToString = "off" Then
-                strEventTime = CStr(dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.QuakeID).Value)
-                txtGeoNetRef.Text = strEventTime
-                sPlace = dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.DateTimeAsString).Value.ToString ''use datetimeasstring
+                strQuakeID = CStr(dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.QuakeID).Value)
+                txtGeoNetRef.Text = strQuakeID
+                sDateTime = dgvEvents.Rows(e.RowIndex).Cells(DisplayCols.DateTimeAsString).Value.ToString ''use datetimeasstring
                 ' The stored time must contain a "T" (otherwise sparts(1) fails). Text of the form
                 ' yyyy-MM-ddTHH:mm:ss.fff becomes "yyyy/MM/dd HH:mm:ss", with the fraction
                 ' dropped.
-                sparts = sPlace.Split(CChar("T"))
+                sparts = sDateTime.Split(CChar("T"))
                 sparts2 = sparts(1).Split(CChar("."))
                 sbEvent.Append(sparts(0))
                 sbEvent.Replace("-", "/")
@@ -231,7 +231,7 @@ Partial Public Class FFrrMain
 
     End Sub
 
-    Private Sub GetPrviousDLFile(sender As System.Object, e As System.EventArgs) Handles cmdGetFile.Click
+    Private Sub GetPreviousDLFile(sender As System.Object, e As System.EventArgs) Handles cmdGetFile.Click
         '' check for existing file
 
         Dim local_file As String = ""
@@ -280,11 +280,11 @@ Partial Public Class FFrrMain
 
     Private Sub cmdDBRows_Click(sender As System.Object, e As System.EventArgs) Handles cmdDBRows.Click
 
-        Dim sPlace As String = ""
+        Dim sQuakeID As String = ""
         Dim sparts() As String
         Dim sparts2() As String
-        Dim sEventCat As String = ""
-        Dim bDir As String = ""
+        Dim sDateTime As String = ""
+        Dim sImportedFile As String = ""
 
         Dim iCtr As Integer = 0
         Dim s As String
@@ -298,10 +298,10 @@ Partial Public Class FFrrMain
                     m_strDateTimeAsString = ""
                     m_strNZDateTimeAsString = ""
                     m_strLocation = ""
-                    sPlace = CStr(row.Cells(DisplayCols.QuakeID).Value)
-                    txtGeoNetRef.Text = sPlace
-                    sEventCat = row.Cells(DisplayCols.DateTimeAsString).Value.ToString
-                    sparts = sEventCat.Split(CChar("T"))
+                    sQuakeID = CStr(row.Cells(DisplayCols.QuakeID).Value)
+                    txtGeoNetRef.Text = sQuakeID
+                    sDateTime = row.Cells(DisplayCols.DateTimeAsString).Value.ToString
+                    sparts = sDateTime.Split(CChar("T"))
                     sparts2 = sparts(1).Split(CChar("."))
                     sb.Length = 0
                     sb.Append(sparts(0))
@@ -314,13 +314,13 @@ Partial Public Class FFrrMain
                     sb.Append(row.Cells(DisplayCols.Location).Value.ToString)
                     sb.Replace("{F}", "")
                     m_strLocation = sb.ToString
-                    bDir = DownloadEventFile(sPlace)
-                    If bDir.Trim > "" Then
+                    sImportedFile = DownloadEventFile(sQuakeID)
+                    If sImportedFile.Trim > "" Then
                         cSB = New SBPlaces()
-                        cSB.GNZRef = sPlace
+                        cSB.GNZRef = sQuakeID
                         cSB.NoFirstBlock = chkNoParaFirst.Checked
                         cSB.BlockedParagraphs = chkBlockParas.Checked
-                        ReadFeltFile(bDir)
+                        ReadFeltFile(sImportedFile)
                         ' A row is added only if ReadFeltFile left text in txtResults. Rows whose
                         ' download failed add nothing.
                         If txtResults.Text.Trim > "" Then

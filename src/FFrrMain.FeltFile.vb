@@ -252,20 +252,20 @@ Partial Public Class FFrrMain
                     If chkCountFelt.Checked Then
                         If Not chkCountInBrackets.Checked Then
                             sbJSON.Append("Count: " & CurrentPlace.CountOfFelt.ToString & vbNewLine)
-                            If chkSuppressPlceToken.Checked = True Then
+                            If chkSuppressPlaceToken.Checked = True Then
                                 sbJSON.Append(CurrentPlace.PlaceName & vbNewLine)
                             Else
                                 sbJSON.Append("Place: " & CurrentPlace.PlaceName & vbNewLine)
                             End If
                         Else
-                            If chkSuppressPlceToken.Checked = True Then
+                            If chkSuppressPlaceToken.Checked = True Then
                                 sbJSON.Append(CurrentPlace.PlaceName & " [" & CurrentPlace.CountOfFelt.ToString & "]" & vbNewLine)
                             Else
                                 sbJSON.Append("Place: " & CurrentPlace.PlaceName & " [" & CurrentPlace.CountOfFelt.ToString & "]" & vbNewLine)
                             End If
                         End If
                     Else
-                        If chkSuppressPlceToken.Checked = True Then
+                        If chkSuppressPlaceToken.Checked = True Then
                             sbJSON.Append(CurrentPlace.PlaceName & vbNewLine)
                         Else
                             sbJSON.Append("Place: " & CurrentPlace.PlaceName & vbNewLine)

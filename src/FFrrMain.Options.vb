@@ -176,7 +176,7 @@ Partial Public Class FFrrMain
 
     Private Function GetTimeZoneName(date1 As Date) As String
         '2. GET THE TIMEZONE
-        Dim lngStrhasDate As Int64
+        Dim lngNZTicks As Int64
         Dim nzTime As DateTime
         Dim retTimeZone As String
 
@@ -184,11 +184,11 @@ Partial Public Class FFrrMain
         nzTime = New System.DateTime(Microsoft.VisualBasic.DateAndTime.Year(date1), Microsoft.VisualBasic.DateAndTime.Month(date1), _
                                      Microsoft.VisualBasic.DateAndTime.Day(date1), Microsoft.VisualBasic.DateAndTime.Hour(date1), _
                                      Microsoft.VisualBasic.DateAndTime.Minute(date1), Microsoft.VisualBasic.DateAndTime.Second(date1), New CultureInfo("en-NZ", False).Calendar)
-        lngStrhasDate = nzTime.Ticks
+        lngNZTicks = nzTime.Ticks
 
         'Create a DateTime variable
         ' Its kind is unspecified, so the check below reads it as New Zealand time, not machine time.
-        Dim thisNZDate As New DateTime(lngStrhasDate, DateTimeKind.Unspecified)
+        Dim thisNZDate As New DateTime(lngNZTicks, DateTimeKind.Unspecified)
 
         Dim timeinfo As TimeZoneInfo
 
@@ -224,7 +224,7 @@ Partial Public Class FFrrMain
                 .CountFeltFlag = chkCountFelt.Checked
                 .PlaceNameFlag = chkNameOfPlace.Checked
                 .CIBracketsFlag = chkCountInBrackets.Checked
-                .SuppressPlaceTokenFlag = chkSuppressPlceToken.Checked
+                .SuppressPlaceTokenFlag = chkSuppressPlaceToken.Checked
                 .PlaceGeometryFlag = chkGetGeometry.Checked
                 .SBCategories = chkSBCategories.Checked
 
@@ -331,7 +331,7 @@ Partial Public Class FFrrMain
             chkCountFelt.Checked = .CountFeltFlag
             chkNameOfPlace.Checked = .PlaceNameFlag
             chkCountInBrackets.Checked = .CIBracketsFlag
-            chkSuppressPlceToken.Checked = .SuppressPlaceTokenFlag
+            chkSuppressPlaceToken.Checked = .SuppressPlaceTokenFlag
             chkGetGeometry.Checked = .PlaceGeometryFlag
             chkSBCategories.Checked = .SBCategories
 
@@ -434,7 +434,7 @@ Partial Public Class FFrrMain
     ''' One handler serves several buttons; the button name chooses which token setting is shown and
     ''' changed.
     ''' </summary>
-    Private Sub OACountTokenValue(sender As System.Object, e As System.EventArgs) Handles cmdOATTokenValue.Click, cmdSepTokenValue.Click, cmdPlaceTokenValue.Click, cmdCountTokenValue.Click, cmdRCTokenValue.Click, cmdMMTokenValue.Click, cmdMMMinTokenValue.Click
+    Private Sub TokenValueClick(sender As System.Object, e As System.EventArgs) Handles cmdOATTokenValue.Click, cmdSepTokenValue.Click, cmdPlaceTokenValue.Click, cmdCountTokenValue.Click, cmdRCTokenValue.Click, cmdMMTokenValue.Click, cmdMMMinTokenValue.Click
         Dim ssMessage, ssTitle, ssCurrent, ssReturn As String
         ssReturn = ""
         ssMessage = ""
@@ -503,7 +503,7 @@ Partial Public Class FFrrMain
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy2Clip.Click
+    Private Sub cmdCopy2Clip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy2Clip.Click
         Clipboard.Clear()
         Clipboard.SetText(txtResults.Text)
     End Sub
@@ -539,9 +539,9 @@ Partial Public Class FFrrMain
     End Sub
 
     Private Sub tsbtnEditMMCodes_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnEditMMCodes.Click
-        Dim sentMsg As New FMMCodesEdit
-        sentMsg.ShowDialog()
-        sentMsg.Dispose()
+        Dim fr As New FMMCodesEdit
+        fr.ShowDialog()
+        fr.Dispose()
     End Sub
 
     Private Sub tsbtnHelp_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnHelp.Click
@@ -561,14 +561,14 @@ Partial Public Class FFrrMain
 
     Private Sub ColourButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdIDFontColour.Click, cmdHeadingFontColour.Click
         Dim colorDialog1 As New ColorDialog()
-        Dim seventeen As Button = DirectCast(sender, Button)
+        Dim cmdButton As Button = DirectCast(sender, Button)
 
         With colorDialog1
             .AllowFullOpen = True
             .SolidColorOnly = True
 
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If seventeen.Name = cmdHeadingFontColour.Name Then
+                If cmdButton.Name = cmdHeadingFontColour.Name Then
                     ' An empty sample label is first given the heading text, or "Felt Reports"
                     ' when the heading is blank, so the chosen colour has visible text; the ID
                     ' label is never filled this way.
