@@ -181,8 +181,6 @@ Partial Public Class FFrrMain
     End Sub
 
     Private Sub tsbtnMulti_Click(sender As System.Object, e As System.EventArgs) Handles tsbtnMulti.Click
-        Dim sb As New System.Text.StringBuilder("")
-
         ' The guard keeps the button from toggling while the form is loading.
         If m_bLoading = False Then
             If tsbtnMulti.Tag.ToString = "off" Then
@@ -286,7 +284,6 @@ Partial Public Class FFrrMain
         Dim sDateTime As String = ""
         Dim sImportedFile As String = ""
 
-        Dim iCtr As Integer = 0
         Dim s As String
         Dim sb As New System.Text.StringBuilder("")
         If dgvEvents.Rows.Count > 0 Then
@@ -350,10 +347,10 @@ Partial Public Class FFrrMain
                         ' The separator is a paragraph of nudHRChars copies of the first character
                         ' of txtChar, or of "_" when txtChar is empty. A value of 5 with "-" gives
                         ' <p>-----</p>.
-                        sb.Append("<p>" & StrDup(CInt(Val(nudHRChars.Value)), (txtChar.Text & "_").Substring(0, 1)) & "</p>" & vbCrLf)
+                        sb.Append("<p>" & StrDup(CInt(nudHRChars.Value), (txtChar.Text & "_").Substring(0, 1)) & "</p>" & vbCrLf)
                     Else
                         ' nudCRNumber line breaks plus one more, so 2 gives three vbCrLf.
-                        For i As Integer = 0 To CInt(Val(nudCRNumber.Value)) - 1
+                        For i As Integer = 0 To CInt(nudCRNumber.Value) - 1
                             sb.Append(vbCrLf)
                         Next
                         sb.Append(vbCrLf)

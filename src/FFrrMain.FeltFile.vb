@@ -8,11 +8,6 @@ Imports System.Text
 Partial Public Class FFrrMain
     Inherits System.Windows.Forms.Form
 
-#Region "Member variables"
-
-#End Region
-
-
 #Region "Private Functions"
 
     ''' <summary>
@@ -26,18 +21,13 @@ Partial Public Class FFrrMain
         Dim bExpectValue As Boolean = False
         Dim bCoords As Boolean = False
         Dim bGeoData As Boolean = False
-        Dim bChangeInExpectValue1 As Boolean = False
         Dim mGeoData As New CFEGLLookup.GeoDat
         Dim intIndex As Integer = 0
         'OK, now we read the file
         Dim strJSON As String = ""
-        Dim lstDesiredReports As New List(Of String)
-        Dim lstTokenToCheck As New List(Of DORVENORConfiguration.CfgLists.TT)
         Dim sbJSON As New StringBuilder("")
-        Dim strPlaceLoc As String = ""
         Dim strLastText As String = ""
         Dim strSBReferenceID As String = ""
-        Dim dblTempDecimal As Decimal = 0
         Dim reader As JsonTextReader
 
         ' The whole file is read into memory before parsing. A missing or unreadable file throws
@@ -123,7 +113,6 @@ Partial Public Class FFrrMain
                     Case JsonToken.[Integer], JsonToken.Float, JsonToken.String
                         ' Now we continue and process the value
                         If bExpectValue = True Then
-                            bChangeInExpectValue1 = True
                             Select Case strLastText.ToLower
                                 Case My.Settings.feltCountToken
                                     cSB.Item(strSBReferenceID).CountOfFelt = CInt(reader.Value)

@@ -175,7 +175,6 @@ Partial Public Class FFrrMain
     End Function
 
     Private Function GetTimeZoneName(date1 As Date) As String
-        '2. GET THE TIMEZONE
         Dim lngNZTicks As Int64
         Dim nzTime As DateTime
         Dim retTimeZone As String
@@ -418,7 +417,7 @@ Partial Public Class FFrrMain
             Else
                 optEventSepCR.Checked = True
             End If
-            nudCRNumber.Value = CType(.EventSepNumLines, Integer)
+            nudCRNumber.Value = .EventSepNumLines
             nudHRChars.Value = .HRNumCharacters
             txtChar.Text = .HRCharacter
             chkNoParaFirst.Checked = .NoParaFirstBlock
@@ -497,7 +496,7 @@ Partial Public Class FFrrMain
                     My.Settings.elementSeparatorToken = ssReturn.ToLower
             End Select
 
-            ToolTip1.SetToolTip(cmdButton, CType(ssReturn, String))
+            ToolTip1.SetToolTip(cmdButton, ssReturn)
             ' Token changes are saved at once rather than waiting for the form to close.
             My.Settings.Save()
         End If
@@ -575,7 +574,7 @@ Partial Public Class FFrrMain
                     If lblHeadTextColour.Text.Trim = "" Then
                         'set the sample text for the label to the actual heading
                         If txtReportHeading.Text.Trim > "" Then
-                            lblHeadTextColour.Text = CType(txtReportHeading.Text, String)
+                            lblHeadTextColour.Text = txtReportHeading.Text
                         Else
                             lblHeadTextColour.Text = "Felt Reports"
                         End If
@@ -615,11 +614,11 @@ Partial Public Class FFrrMain
                 If optEventSepHR.Checked Then
                     ' Example: 20 characters of "_" gives "<p>" followed by twenty underscores and
                     ' "</p>". An empty character box also gives "_".
-                    sbFinalString.Append("<p>" + Strings.StrDup(CType(Val(nudHRChars.Value), Integer), (txtChar.Text & "_").Substring(0, 1)) + "</p>")
+                    sbFinalString.Append("<p>" + Strings.StrDup(CInt(nudHRChars.Value), (txtChar.Text & "_").Substring(0, 1)) + "</p>")
                 Else
                     ' Writes the chosen number of line breaks plus one more; a count of 2 gives
                     ' three newlines.
-                    For numberOfBreaks = 0 To CInt(Val(nudCRNumber.Value)) - 1
+                    For numberOfBreaks = 0 To CInt(nudCRNumber.Value) - 1
                         sbFinalString.Append(vbNewLine)
                     Next
                     sbFinalString.Append(vbNewLine)

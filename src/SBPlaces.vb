@@ -365,7 +365,6 @@ Friend Class SBPlaces
         Dim intCtMM11 As Integer = 0
         Dim intCtMM12 As Integer = 0
 
-        Dim strHold As String = ""
 
         Dim intParaCount As Integer = 0
 
@@ -770,7 +769,6 @@ Friend Class SBPlaces
         Dim enumMP As IEnumerator
         Dim objMP As SBPlace
         Dim sbNames As New System.Text.StringBuilder("")
-        Dim strHold As String = ""
 
         enumMP = colRecords.GetEnumerator
 

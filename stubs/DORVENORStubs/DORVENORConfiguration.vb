@@ -17,11 +17,6 @@ Namespace DORVENORConfiguration
         End Enum
     End Class
 
-    Public Class CfgLists
-        Public Class TT
-        End Class
-    End Class
-
     Public Class CommonApplicationData
         ''' <summary>
         ''' The folder named by DORVENOR_DATA when set, else the machine's common application data
